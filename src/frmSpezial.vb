@@ -1,0 +1,4 @@
+Public Class frmSpezial
+    Inherits System.Windows.Forms.Form
+
+End Class
