@@ -187,6 +187,10 @@ Partial Class frmÜbersicht
         Me.picUELogo.Name = "picUELogo"
         Me.picUELogo.TabStop = False
         '
+        'ComPort
+        '
+        Me.ComPort.ReadTimeout = 500
+        '
         'lblTP
         '
         resources.ApplyResources(Me.lblTP, "lblTP")
