@@ -88,6 +88,10 @@ Public Class LoggerLeitung
 
     Public Sub New(ByVal ParamArray datensätze As String())
         IO.File.Delete(loggerEnde)
+        ' Links left by an aborted run may point to this run's pty.
+        For Each alt As String In IO.Directory.GetFiles("/dev", "ttyUSB-test*")
+            IO.File.Delete(alt)
+        Next
         socat = Process.Start("socat", "pty,raw,echo=0,link=" & Port & " pty,raw,echo=0,link=" & loggerEnde)
         Do Until IO.File.Exists(loggerEnde) And IO.File.Exists(Port)
             Thread.Sleep(50)
