@@ -110,5 +110,6 @@ Public Class LoggerLeitung
         If logger IsNot Nothing Then logger.Kill()
         socat.Kill()
         socat.WaitForExit()
+        IO.File.Delete(Port)
     End Sub
 End Class
