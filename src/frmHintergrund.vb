@@ -260,7 +260,7 @@ Public Class frmHintergrund
 
 #Region "TSM_Datei Speichern und Dateikonvertierung"
 
-    Private Sub tsmnuÖffnen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmnuÖffnen.Click
+    Private Sub tsmnuÖffnen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmnuÖffnen.Click, mnuÖffnen.Click
 
         Me.Cursor = Cursors.AppStarting
 
@@ -298,7 +298,7 @@ Public Class frmHintergrund
 
 #Region "TSM_Drucken"
 
-    Private Sub tsmnuDrucken_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmnuDrucken.Click
+    Private Sub tsmnuDrucken_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmnuDrucken.Click, mnuDrucken.Click
 
         Dim g As Graphics = Me.CreateGraphics()
         Dim mDrucker As String
@@ -520,14 +520,15 @@ Public Class frmHintergrund
 
             ' Rows start at y 35 and step 10 mm, so the row drawn at y 255 is the first to reach
             ' the limit. Each page holds the header plus 23 rows, and the footer sits at y 265.
-            If y1 >= 250 Then
+            ' The last row ends the job even when it fills the page.
+            If y1 >= 250 And mDruckSeite < ZeilenZahl - 2 Then
                 '2.Seite der Ausdrucks vorbereiten
                 j = 0
                 y1 = 25
                 ' k and j are form fields because PrintPage is raised once per page, so the
                 ' position must survive between calls. Both go back to 0 after the last row so the
-                ' next job starts from the top.
-                k = mDruckSeite
+                ' next job starts from the top. The next page starts after the row just drawn.
+                k = mDruckSeite + 1
                 e.HasMorePages = True
                 Exit For
             Else

@@ -17,6 +17,8 @@ Public Module UI
                             End Sub)
         t.IsBackground = True
         t.SetApartmentState(ApartmentState.STA)
+        ' As on a German desktop, the culture that Globale keeps for showing values.
+        t.CurrentCulture = New Globalization.CultureInfo("de-DE")
         t.Start()
         Return t
     End Function
@@ -47,26 +49,35 @@ Public Module UI
 End Module
 
 ''' <summary>
-''' Answers the message boxes that the code under test shows, in order (OK when none is left), and
-''' keeps their captions.
+''' Answers the dialogs that the code under test shows, in order, and keeps their captions. A
+''' DialogResult answers a message box (OK when none is left); a text is typed into a file dialog
+''' or an input box, which is then accepted.
 ''' </summary>
 Public Class Dialoge
     Implements IDisposable
     Public ReadOnly Titel As New List(Of String)
-    Private ReadOnly antworten As Queue(Of DialogResult)
+    Private ReadOnly antworten As Queue(Of Object)
     Private ReadOnly gesehen As New HashSet(Of Form)
     Private WithEvents uhr As New Windows.Forms.Timer With {.Interval = 100}
 
-    Public Sub New(ByVal ParamArray antworten As DialogResult())
-        Me.antworten = New Queue(Of DialogResult)(antworten)
+    Public Sub New(ByVal ParamArray antworten As Object())
+        Me.antworten = New Queue(Of Object)(antworten)
         uhr.Start()
     End Sub
 
     Private Sub uhr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles uhr.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If f.GetType.Name = "MessageBoxForm" AndAlso f.Visible AndAlso gesehen.Add(f) Then
+            If f.Modal AndAlso f.Visible AndAlso f.GetType.Namespace <> "TP62" AndAlso gesehen.Add(f) Then
                 Titel.Add(f.Text)
-                f.DialogResult = If(antworten.Count > 0, antworten.Dequeue, DialogResult.OK)
+                Dim antwort As Object = If(antworten.Count > 0, antworten.Dequeue, DialogResult.OK)
+                If TypeOf antwort Is String Then
+                    Dim feld As Control = f.Controls.OfType(Of TextBox).FirstOrDefault
+                    If feld Is Nothing Then feld = f.Controls.OfType(Of ComboBox).Last(Function(c) c.GetType Is GetType(ComboBox))
+                    feld.Text = CStr(antwort)
+                    f.AcceptButton.PerformClick()
+                Else
+                    f.DialogResult = CType(antwort, DialogResult)
+                End If
             End If
         Next
     End Sub

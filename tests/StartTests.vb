@@ -7,6 +7,10 @@ Public Class StartTests
         UI.Ausführen(
             Sub()
                 Hauptfenster()
+                ' A table left by another test goes the program's own way, to a fresh overview.
+                Using New Dialoge(DialogResult.No)
+                    If TP62.Globale.tabVorhanden Then TP62.Globale.löscheTabelle()
+                End Using
 
                 ' Mono reads the state back as Normal, so the window manager's maximized size is checked.
                 Dim bis As Date = Now.AddSeconds(5)
@@ -17,6 +21,7 @@ Public Class StartTests
                 Assert.Same(Forms.frmHintergrund, Forms.frmÜbersicht.MdiParent)
                 Assert.True(Forms.frmÜbersicht.Visible)
                 Assert.True(Forms.frmÜbersicht.btnLesen.Visible)
+                Assert.True(Forms.frmÜbersicht.lblNoData.Visible)
 
                 Using bild As New Bitmap(Forms.frmÜbersicht.Width, Forms.frmÜbersicht.Height)
                     Dim malen = GetType(TP62.frmÜbersicht).GetMethod("frmÜbersicht_Paint", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
