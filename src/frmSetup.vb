@@ -19,8 +19,9 @@ Public Class frmSetup
     Private reSet As Boolean = False
 
     Private Sub frmSetup_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Answering No cancels the close and leaves the dialog open with its edits intact.
-        If geändert Then
+        ' Answering No cancels the close and leaves the dialog open with its edits intact. Mono
+        ' closes the dialog for the save button before its Click handler clears geändert.
+        If geändert And Me.DialogResult <> DialogResult.OK Then
             If MessageBox.Show(My.Resources.frmSetup_AbbrechenWarnungText1 & vbCrLf & _
                                My.Resources.frmSetup_AbbrechenWarnungText2, _
                                My.Resources.frmSetup_AbbrechenWarnungCaption, _
@@ -97,6 +98,8 @@ Public Class frmSetup
         chkAnzHygMarke.Checked = My.Settings.AnzHygMarke
         ' The value must lie within the designer range of 50 to 70, or NumericUpDown throws.
         numHygTemperatur.Value = My.Settings.HygTemperatur
+        txtEmail.Text = My.Settings.AbsEmail
+        txtKunde.Text = My.Settings.Kunde
         ' From here on, control events count as user edits.
         geLaden = True
         Me.Cursor = Cursors.Default
@@ -249,6 +252,8 @@ Public Class frmSetup
         My.Settings.TP62_S = chkTP62S.Checked
         My.Settings.AnzHygMarke = chkAnzHygMarke.Checked
         My.Settings.HygTemperatur = numHygTemperatur.Value
+        My.Settings.AbsEmail = txtEmail.Text
+        My.Settings.Kunde = txtKunde.Text
         My.Settings.Save()
 
         ' Views are refreshed only for options that were changed after Load finished.
