@@ -134,6 +134,7 @@ Public Class frmHintergrund
             tsmDe.Image = My.Resources.de_1
             tsmnuDe.CheckState = CheckState.Checked
         End If
+        Call TextAnzeige()
 
         Call HilfeEinstellungen()
 

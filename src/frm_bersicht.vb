@@ -27,6 +27,7 @@ Public Class frmÜbersicht
     ''' </summary>
     Private Sub frmÜbersicht_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        Call TextAnzeige()
         Me.WindowState = FormWindowState.Maximized
         Globale.DatenGelesen = False
         Call AnzeigenÄnderung()

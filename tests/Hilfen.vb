@@ -46,6 +46,15 @@ Public Module UI
         TP62.My.MySettings.Default.Sprache = "de"
         If Not Forms.frmHintergrund.Visible Then Forms.frmHintergrund.Show()
     End Sub
+
+    ''' <summary>
+    ''' A fresh overview, the program's own way (a shown table is dropped without saving).
+    ''' </summary>
+    Public Sub NeueÜbersicht()
+        Using New Dialoge(DialogResult.No)
+            TP62.Globale.löscheTabelle()
+        End Using
+    End Sub
 End Module
 
 ''' <summary>

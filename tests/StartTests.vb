@@ -7,10 +7,8 @@ Public Class StartTests
         UI.Ausführen(
             Sub()
                 Hauptfenster()
-                ' A table left by another test goes the program's own way, to a fresh overview.
-                Using New Dialoge(DialogResult.No)
-                    If TP62.Globale.tabVorhanden Then TP62.Globale.löscheTabelle()
-                End Using
+                ' What other tests left goes, as the program does it.
+                NeueÜbersicht()
 
                 ' Mono reads the state back as Normal, so the window manager's maximized size is checked.
                 Dim bis As Date = Now.AddSeconds(5)
