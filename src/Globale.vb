@@ -949,7 +949,7 @@ Module Globale
 
         mail.Body = "Fehlermeldung vom " & Format(Now, "dd.MM.yyyy HH:mm") & ":" & vbCrLf & vbCrLf & fehlerMeldung
         Dim smtp As New System.Net.Mail.SmtpClient
-        smtp.Host = "securemail.vendor.example"
+        smtp.Host = My.Settings.SmtpServer
         smtp.Port = 587
         smtp.UseDefaultCredentials = False
         smtp.Credentials = anmeldeInfo

@@ -60,11 +60,12 @@ End Module
 ''' <summary>
 ''' Answers the dialogs that the code under test shows, in order, and keeps their captions. A
 ''' DialogResult answers a message box (OK when none is left); a text is typed into a file dialog
-''' or an input box, which is then accepted.
+''' or an input box, which is then accepted. Texte keeps each dialog's texts, joined by "|".
 ''' </summary>
 Public Class Dialoge
     Implements IDisposable
     Public ReadOnly Titel As New List(Of String)
+    Public ReadOnly Texte As New List(Of String)
     Private ReadOnly antworten As Queue(Of Object)
     Private ReadOnly gesehen As New HashSet(Of Form)
     Private WithEvents uhr As New Windows.Forms.Timer With {.Interval = 100}
@@ -78,6 +79,7 @@ Public Class Dialoge
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             If f.Modal AndAlso f.Visible AndAlso f.GetType.Namespace <> "TP62" AndAlso gesehen.Add(f) Then
                 Titel.Add(f.Text)
+                Texte.Add(String.Join("|", f.GetType.GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Where(Function(feld) feld.FieldType Is GetType(String)).Select(Function(feld) CStr(feld.GetValue(f)))))
                 Dim antwort As Object = If(antworten.Count > 0, antworten.Dequeue, DialogResult.OK)
                 If TypeOf antwort Is String Then
                     Dim feld As Control = f.Controls.OfType(Of TextBox).FirstOrDefault

@@ -198,6 +198,18 @@ Namespace My
                 Me("Kunde") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("securemail.vendor.example")>  _
+        Public Property SmtpServer() As String
+            Get
+                Return CType(Me("SmtpServer"),String)
+            End Get
+            Set
+                Me("SmtpServer") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
