@@ -154,10 +154,8 @@ Module Globale
                 EName(n) = wahl(n).Substring(wahl(n).Count - 4)
             Next
 
-            ' Restores the culture captured when the module was first used, not whatever
-            ' globKulturelles set since then.
-            My.Application.ChangeUICulture(CStr(idiom))
-            My.Application.ChangeCulture(CStr(idiom))
+            ' Restores the culture of the chosen language, in which the table is shown and saved.
+            globKulturelles()
 
             createTable(ZeilenZahl)
         Else
@@ -331,13 +329,14 @@ Module Globale
                 ' Drops the "_" that globDatenSpeichern writes before each name.
                 EName(x) = DatenZeile(x + 1).Split(vbTab)(2).Substring(1)
 
-                ' CInt rounds to whole numbers, so a saved 21,5 loads as 22.
-                T1(x) = CInt(DatenZeile(x + 1).Split(vbTab)(3))
-                T2(x) = CInt(DatenZeile(x + 1).Split(vbTab)(4))
-                T3(x) = CInt(DatenZeile(x + 1).Split(vbTab)(5))
-                T4(x) = CInt(DatenZeile(x + 1).Split(vbTab)(6))
-                T5(x) = CInt(DatenZeile(x + 1).Split(vbTab)(7))
-                T6(x) = CInt(DatenZeile(x + 1).Split(vbTab)(8))
+                ' The file holds the numbers in the language's format; as in globDatenLesen the
+                ' dots become commas. CInt rounds to whole numbers, so a saved 21,5 loads as 22.
+                T1(x) = CInt(DatenZeile(x + 1).Split(vbTab)(3).Replace(".", ","))
+                T2(x) = CInt(DatenZeile(x + 1).Split(vbTab)(4).Replace(".", ","))
+                T3(x) = CInt(DatenZeile(x + 1).Split(vbTab)(5).Replace(".", ","))
+                T4(x) = CInt(DatenZeile(x + 1).Split(vbTab)(6).Replace(".", ","))
+                T5(x) = CInt(DatenZeile(x + 1).Split(vbTab)(7).Replace(".", ","))
+                T6(x) = CInt(DatenZeile(x + 1).Split(vbTab)(8).Replace(".", ","))
                 ' The saved mark is taken as stored and not recomputed.
                 HygMarke(x) = CInt(DatenZeile(x + 1).Split(vbTab)(9))
 

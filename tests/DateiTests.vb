@@ -1,3 +1,4 @@
+Imports System.Threading
 Imports TP62.My.MyProject
 Imports TP62.My.Resources
 
@@ -6,9 +7,9 @@ Public Class DateiTests
         Return Enumerable.Range(1, anzahl).Select(Function(i) "14.12.2026 08:15" & vbTab & "21.5" & vbTab & "35.0" & vbTab & "48.5" & vbTab & "56.0" & vbTab & "61.5" & vbTab & "65.0" & vbTab & "57" & vbTab & "K" & i.ToString("000")).ToArray
     End Function
 
-    Private Shared Sub Lesen(ByVal anzahl As Integer)
+    Private Shared Sub Lesen(ByVal ParamArray datensätze As String())
         TP62.My.MySettings.Default.HygTemperatur = 55
-        Using New LoggerLeitung(Datensätze(anzahl))
+        Using New LoggerLeitung(datensätze)
             Using New Dialoge(DialogResult.No)
                 Forms.frmHintergrund.mnuRead.PerformClick()
             End Using
@@ -26,7 +27,7 @@ Public Class DateiTests
                 Hauptfenster()
                 Dim ordner As String = IO.Path.Combine(IO.Path.GetTempPath, "tp62-" & Guid.NewGuid.ToString)
                 TP62.My.MySettings.Default.SpeicherPfad = ordner
-                Lesen(2)
+                Lesen(Datensätze(2))
 
                 Dim speichern As New Dialoge()
                 Forms.frmHintergrund.tsmnuSpeichern.PerformClick()
@@ -61,6 +62,39 @@ Public Class DateiTests
     End Sub
 
     <Fact>
+    Public Sub EnglischGespeicherteWerteKommenGleichZurück()
+        UI.Ausführen(
+            Sub()
+                Hauptfenster()
+                Dim ordner As String = IO.Path.Combine(IO.Path.GetTempPath, "tp62-" & Guid.NewGuid.ToString)
+                TP62.My.MySettings.Default.SpeicherPfad = ordner
+                ' The desktop stays German (see UI); the program's language is English.
+                TP62.My.MySettings.Default.Sprache = "en"
+                Try
+                    NeueÜbersicht()
+                    Lesen("14.12.2026 08:15" & vbTab & "40.0" & vbTab & "50.0" & vbTab & "60.0" & vbTab & "62.0" & vbTab & "64.0" & vbTab & "66.0" & vbTab & "0" & vbTab & "K001")
+                    Assert.Equal("40.0°C", Feld("txtT10"))
+                    Assert.Equal("en-GB", Thread.CurrentThread.CurrentUICulture.Name)
+
+                    Using New Dialoge()
+                        Forms.frmHintergrund.tsmnuSpeichern.PerformClick()
+                    End Using
+                    Dim datei As String = IO.Path.Combine(ordner, "TP62_" & Format(Now, "yyMMdd") & ".xls")
+                    Assert.Equal({"40.0", "50.0", "60.0", "62.0", "64.0", "66.0"}, IO.File.ReadAllLines(datei)(1).Split(vbTab).Skip(3).Take(6))
+
+                    Using New Dialoge(DialogResult.No, datei)
+                        Forms.frmHintergrund.mnuÖffnen.PerformClick()
+                    End Using
+                    Assert.Equal("40°C", Feld("txtT10"))
+                    Assert.Equal("66°C", Feld("txtT60"))
+                Finally
+                    TP62.My.MySettings.Default.Sprache = "de"
+                    TP62.Globale.globKulturelles()
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub DruckBrichtNach23ZeilenUmUndBeginntNeu()
         UI.Ausführen(
             Sub()
@@ -73,10 +107,10 @@ Public Class DateiTests
                                 End Using
                             End Function
 
-                Lesen(23)
+                Lesen(Datensätze(23))
                 Assert.False(seite())
 
-                Lesen(24)
+                Lesen(Datensätze(24))
                 Assert.True(seite())
                 Assert.False(seite())
                 ' The next print starts again at the first row.
@@ -90,7 +124,7 @@ Public Class DateiTests
         UI.Ausführen(
             Sub()
                 Hauptfenster()
-                Lesen(1)
+                Lesen(Datensätze(1))
                 Dim beenden As New Dialoge(DialogResult.Yes, DialogResult.Cancel)
                 Forms.frmHintergrund.Close()
                 beenden.Dispose()
