@@ -16,11 +16,10 @@ Module CustomFont
             _pfc = New Drawing.Text.PrivateFontCollection
 
             ' AddMemoryFont needs an unmanaged pointer, so the resource bytes are copied there
-            ' first.
+            ' first. The collection keeps using that memory, so it stays allocated.
             Dim fontMem As IntPtr = System.Runtime.InteropServices.Marshal.AllocCoTaskMem(My.Resources.PRESDNTN.Length)
             System.Runtime.InteropServices.Marshal.Copy(My.Resources.PRESDNTN, 0, fontMem, My.Resources.PRESDNTN.Length)
             _pfc.AddMemoryFont(fontMem, My.Resources.PRESDNTN.Length)
-            System.Runtime.InteropServices.Marshal.FreeCoTaskMem(fontMem)
         Catch ex As Exception
 
         End Try

@@ -302,7 +302,7 @@ Module Globale
                 Dim dmyMesszeit As String = DatenZeile(x + 1).Split(vbTab)(1)
                 Dim messZeitWert As DateTime
                 Try
-                    messZeitWert = CDate(dmyMesszeit)
+                    messZeitWert = CDate(Left(dmyMesszeit, 8))
                 Catch ex As Exception
 
                 End Try
@@ -707,22 +707,24 @@ Module Globale
                         If timeOut = 3 Then Exit Do
                     Loop
 
-                    ' A full transfer ends with "e". The reply is extended in 1-second steps until
-                    ' its last character is "e", with no limit on the wait.
+                    ' A full transfer ends with "e". A reply is extended in 1-second steps until
+                    ' its last character is "e" or a step brings nothing more.
                     If abWarten Then
-                        Do Until antwort.Chars(antwort.Count - 1) = "e"
+                        Do Until antwort = "" OrElse antwort.Chars(antwort.Count - 1) = "e"
                             Sleep(1000)
-                            antwort &= .ReadExisting
+                            Dim weiter As String = .ReadExisting
+                            If weiter = "" Then Exit Do
+                            antwort &= weiter
                         Loop
 
                     End If
 
-                    ' Set for any reply, including those to "(i)" and "(n)".
-                    DatenGelesen = True
+                    ' Set only for the reply to a read request, not for "(i)" and "(n)".
+                    If abWarten Then DatenGelesen = True
 
                     ' The message is left out while deleting and when a failure was already
                     ' reported, so repeated calls show it only once.
-                    If timeOut > 2 And LöscheDaten = False And VerbindungsProbleme = False Then
+                    If antwort = "" And LöscheDaten = False And VerbindungsProbleme = False Then
 
                         MessageBox.Show(My.Resources.globAnFrage_KeineDatenanCOMText1 & frmÜbersicht.ComPort.PortName & My.Resources.globAnFrage_KeineDatenanCOMText2 & vbCrLf & My.Resources.globAnFrage_KeineDatenanCOMText3, My.Resources.globAnFrage_KeineDatenanCOMCaption & My.Settings.ComPort, MessageBoxButtons.OK, MessageBoxIcon.Error)
 
@@ -782,7 +784,6 @@ Module Globale
                         Sleep(2500)
 
                         antwort = .ReadExisting
-                        DatenGelesen = True
 
                         If antwort = "" And VerbindungsProbleme = False Then
                             MessageBox.Show(My.Resources.globAnFrage_KeineDatenanCOMText1 & frmÜbersicht.ComPort.PortName & My.Resources.globAnFrage_KeineDatenanCOMText2 & vbCrLf & My.Resources.globAnFrage_KeineDatenanCOMText3, My.Resources.globAnFrage_KeineDatenanCOMCaption & My.Settings.ComPort, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -848,10 +849,11 @@ Module Globale
             If dResult = DialogResult.No Then Exit Sub
         End If
 
-        ' Any error while writing is swallowed without a message.
+        ' An error while writing is passed on; the file is closed in any case.
+        Dim wrDaten As StreamWriter = Nothing
         Try
             With frmÜbersicht.pnlGesamt
-                Dim wrDaten As New StreamWriter(sPfad, False)
+                wrDaten = New StreamWriter(sPfad, False)
 
                 ' The header row comes first, and globDateiLesen skips it. Without the hygiene
                 ' column, the header and each row end in an empty field.
@@ -872,9 +874,9 @@ Module Globale
                 MessageBox.Show(My.Resources.globDatenSpeichern_ErfolgreichText1 & dateiName & My.Resources.globDatenSpeichern_ErfolgreichText2 & My.Settings.SpeicherPfad & My.Resources.globDatenSpeichern_ErfolgreichText3, My.Resources.globDatenSpeichern_ErfolgreichCaption)
             End With
         Catch ex As Exception
-
+            Throw
         Finally
-
+            If wrDaten IsNot Nothing Then wrDaten.Close()
         End Try
     End Sub
 
@@ -936,6 +938,7 @@ Module Globale
 
         Dim absender As String = ""
         If absender = "" Then absender = InputBox("Bitte geben Sie Ihre Email-Adresse als Absender ein.", "Abesenderadresse")
+        If absender = "" Then Exit Sub
 
         mail.From = New System.Net.Mail.MailAddress(absender)
         mail.To.Add("software@vendor.example")
@@ -950,6 +953,7 @@ Module Globale
         Dim smtp As New System.Net.Mail.SmtpClient
         smtp.Host = My.Settings.SmtpServer
         smtp.Port = 587
+        smtp.EnableSsl = True
         smtp.UseDefaultCredentials = False
         smtp.Credentials = anmeldeInfo
 

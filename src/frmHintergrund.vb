@@ -319,6 +319,7 @@ Public Class frmHintergrund
         AddHandler pd.PrintPage, AddressOf ÜbersichtDrucken
         pd.PrinterSettings.Copies = 1
         pd.Print()
+        g.Dispose()
 
     End Sub
 
@@ -656,8 +657,11 @@ Public Class frmHintergrund
                                         My.Resources.SprachUmstFrage_C, MessageBoxButtons.OKCancel, _
                                         MessageBoxIcon.Question)
 
-            ' Cancel keeps the new language saved and active on this thread, without a restart.
+            ' Cancel keeps the new language saved and active on this thread, without a restart,
+            ' and shows a fresh overview again.
             If MyAntwort = Windows.Forms.DialogResult.Cancel Then
+                frmÜbersicht.MdiParent = Me
+                frmÜbersicht.Show()
                 Exit Sub
             End If
 
@@ -681,6 +685,7 @@ Public Class frmHintergrund
 
                 End
             Catch ex As Exception
+                sprachNeuStart = False
                 MessageBox.Show("1" & ex.Message)
             End Try
 

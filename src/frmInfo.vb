@@ -52,7 +52,7 @@ Public Class frmInfo
     Private Sub NeueNachricht(ByVal sRecipient As String, Optional ByVal sSubject As String = "", Optional ByVal sBody As String = "")
         Dim sAllParam As String = ""
         If sSubject.Length > 0 Then AddMailParam(sAllParam, "subject=" & sSubject)
-        If sBody.Length > 0 Then AddMailParam(sAllParam, "body=" & sBody.Replace(vbLf, "%0d").Replace(vbCr, "%0a"))
+        If sBody.Length > 0 Then AddMailParam(sAllParam, "body=" & sBody.Replace(vbCr, "%0d").Replace(vbLf, "%0a"))
         Process.Start("mailto: " & sRecipient & sAllParam)
     End Sub
 

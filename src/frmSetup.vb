@@ -162,6 +162,7 @@ Public Class frmSetup
             Dim AllePorts() As String = SerialPort.GetPortNames
             Array.Sort(AllePorts)
             Dim Port As String
+            SchnittStelle = ""
             ' SerialPort öffnen und prüfen, ob TP62 daran angeschlossen ist
             For Each Port In AllePorts
                 cboComPort.Text = Port

@@ -76,6 +76,9 @@ Public Class frmÜbersicht
 
         e.Graphics.DrawString(PrgName, FontDRK, Brushes.Snow, ((lblTP.Top - 10) * -1), 20, myDrkFormat)
         e.Graphics.ResetTransform()
+        beraBack.Dispose()
+        FontDRK.Dispose()
+        myDrkFormat.Dispose()
 
 
     End Sub

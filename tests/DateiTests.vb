@@ -58,6 +58,14 @@ Public Class DateiTests
                 Assert.Equal("57 cm ", Feld("txtHygMarke0"))
                 Assert.Equal("K002", Feld("txtName1"))
                 Assert.Null(Forms.frmÜbersicht.pnlGesamt.Controls("txtName2"))
+
+                ' A write that fails (a full disk, through a link to /dev/full) is not passed over.
+                IO.File.Delete(datei)
+                Process.Start("ln", "-s /dev/full " & datei).WaitForExit()
+                Dim voll As New Dialoge(DialogResult.Yes)
+                Assert.ThrowsAny(Of IO.IOException)(Sub() Forms.frmHintergrund.tsmnuSpeichern.PerformClick())
+                voll.Dispose()
+                Assert.Equal({globDatenSpeichern_DateiVorhandenCaption}, voll.Titel)
             End Sub)
     End Sub
 

@@ -1,3 +1,4 @@
+Imports System.Security.Cryptography.X509Certificates
 Imports TP62.My.MyProject
 
 Public Class FehlerTests
@@ -52,11 +53,16 @@ Public Class FehlerTests
                 Dim start As New ProcessStartInfo("mono", "SmtpStandIn.exe " & ordner) With {.UseShellExecute = False, .RedirectStandardOutput = True}
                 Using server As Process = Process.Start(start)
                     server.StandardOutput.ReadLine()
+                    ' The report goes over TLS (the stand-in refuses a login without it) to a server
+                    ' whose certificate is trusted.
+                    Dim zertifikat As String = New X509Certificate2(IO.Path.Combine(ordner, "standin.crt")).GetCertHashString
+                    Net.ServicePointManager.ServerCertificateValidationCallback = Function(s, z, k, f) z.GetCertHashString = zertifikat
                     Dim senden As New Dialoge("labor@molkerei.example")
                     Forms.frmFehlerMeldg.Show()
                     Forms.frmFehlerMeldg.btnEmail.PerformClick()
                     senden.Dispose()
                     server.Kill()
+                    Net.ServicePointManager.ServerCertificateValidationCallback = Nothing
                     Assert.Equal("Abesenderadresse", senden.Titel.First)
                     Assert.Contains("Fehlermeldung gesendet!", senden.Texte.Last)
                 End Using
@@ -71,6 +77,13 @@ Public Class FehlerTests
                 Forms.frmFehlerMeldg.btnEmail.PerformClick()
                 ohne.Dispose()
                 Assert.Contains("Probleme beim Senden der Fehlermeldung!", ohne.Texte.Last)
+
+                ' Cancelling the prompt for the sender's address sends nothing.
+                Dim abbrechen As New Dialoge(DialogResult.Cancel)
+                Forms.frmFehlerMeldg.Show()
+                Forms.frmFehlerMeldg.btnEmail.PerformClick()
+                abbrechen.Dispose()
+                Assert.Equal({"Abesenderadresse"}, abbrechen.Titel)
             End Sub)
     End Sub
 

@@ -35,8 +35,8 @@ Public Class SpracheTests
                 Assert.False(Forms.frmHintergrund.tsmnuDe.Checked)
                 Assert.Equal("&Fichier", mnuDatei)
 
-                ' A new overview, as after the restart, shows its texts in French.
-                NeueÜbersicht()
+                ' The overview is shown again, with its texts in French.
+                Assert.True(Forms.frmÜbersicht.Visible)
                 Assert.Equal("Aucune donnée n'a encore été lue !", Forms.frmÜbersicht.lblNoData.Text)
 
                 Using New Dialoge(DialogResult.Cancel)
