@@ -475,6 +475,7 @@ Module Globale
         ReDim T1(1), T2(1), T3(1), T4(1), T5(1), T6(1)
         ReDim HygMarke(1)
         DatenGelesen = False
+        tabVorhanden = False
 
         frmHintergrund.mnuSpeichern.Enabled = False
         frmHintergrund.mnuSpeichernUnter.Enabled = False

@@ -639,6 +639,7 @@ Public Class frmHintergrund
         End Select
 
         frmÜbersicht.Close()
+        tabVorhanden = False
 
         'Sichert die Kulturinfo über den ganzen Thread
         Thread.CurrentThread.CurrentCulture = New CultureInfo(culture)

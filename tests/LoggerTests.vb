@@ -67,15 +67,23 @@ Public Class LoggerTests
         UI.Ausführen(
             Sub()
                 Hauptfenster()
+                Using New LoggerLeitung(K001)
+                    Lesen()
+                End Using
                 Dim dialog As Dialoge
                 Using New LoggerLeitung()
                     dialog = Lesen()
                 End Using
 
-                Assert.Contains(globDatenLesen_SpeicherLeerCaption, dialog.Titel)
+                Assert.Equal({globlöscheTabelle_DatenSpeichernCaption, globDatenLesen_SpeicherLeerCaption}, dialog.Titel)
                 Assert.Null(Feld("txtName0"))
                 Assert.True(Forms.frmÜbersicht.lblNoData.Visible)
                 Assert.True(Forms.frmÜbersicht.btnLesen.Visible)
+
+                ' The table is gone, so the next read does not offer to save it.
+                Using New LoggerLeitung()
+                    Assert.Equal({globDatenLesen_SpeicherLeerCaption}, Lesen().Titel)
+                End Using
             End Sub)
     End Sub
 
