@@ -19,7 +19,6 @@ Module Globale
     Public errMeldungOffen As Boolean
     Public DatenGelesen As Boolean = False
     Public VerbindungsProbleme As Boolean = False, WarteZeit As Integer = My.Settings.LesePause
-    Dim idiom As Object = My.Application.Culture.ToString
     Public fehlerMeldung As String = ""
     Public tabVorhanden As Boolean = False
     Dim abBruch As Boolean = False
@@ -211,7 +210,6 @@ Module Globale
 
         Dim b As Integer
         For b = 1 To 20
-            Dim cDelta100 As Decimal = Ceiling(Delta100 * b)
             ' Callers only pass an upper value at or above the threshold. By step 20 the sum is
             ' therefore at least that value, so the loop always exits and the result stays between
             ' offset + 1 and offset + 20.
@@ -447,7 +445,7 @@ Module Globale
             ' DialogResult.None, so the table is cleared without saving.
             If VerbindungsProbleme = False Then wasSpeichern = MessageBox.Show(My.Resources.globlöscheTabelle_DatenSpeichernText, My.Resources.globlöscheTabelle_DatenSpeichernCaption, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
 
-            abBruch = IIf(wasSpeichern = DialogResult.Cancel, True, False)
+            abBruch = (wasSpeichern = DialogResult.Cancel)
 
             If wasSpeichern = DialogResult.Yes Then globDatenSpeichern()
             If wasSpeichern = DialogResult.Cancel Then Exit Sub
@@ -486,10 +484,8 @@ Module Globale
         ' Closing disposes the default instance of frmÜbersicht. The next reference creates a
         ' fresh one in its designer state, which is shown again as MDI child.
         frmÜbersicht.Close()
-        Dim frmNeu As New Form
-        frmNeu = frmÜbersicht
-        frmNeu.MdiParent = frmHintergrund
-        frmNeu.Show()
+        frmÜbersicht.MdiParent = frmHintergrund
+        frmÜbersicht.Show()
     End Sub
     ''' <summary>
     ''' The control names built here are the keys that createTable, löscheTabelle,
@@ -937,8 +933,7 @@ Module Globale
         anmeldeInfo.UserName = "<SMTP_USER>"
         anmeldeInfo.Password = "<SMTP_PASSWORD>"
 
-        Dim absender As String = ""
-        If absender = "" Then absender = InputBox("Bitte geben Sie Ihre Email-Adresse als Absender ein.", "Abesenderadresse")
+        Dim absender As String = InputBox("Bitte geben Sie Ihre Email-Adresse als Absender ein.", "Abesenderadresse")
         If absender = "" Then Exit Sub
 
         mail.From = New System.Net.Mail.MailAddress(absender)

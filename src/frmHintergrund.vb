@@ -98,7 +98,6 @@ Public Class frmHintergrund
         Dim mCaption As String
 
         Me.WindowState = FormWindowState.Maximized
-        Dim mFormular As New Form
 
         ' First-run path: language choice, then setup. Cancelling either ends the program before
         ' the main window is used.
@@ -110,8 +109,7 @@ Public Class frmHintergrund
             mCaption = My.Resources.frmHintergrund_NeuStartCaption
             MessageBox.Show(Meldung, mCaption, MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
-            mFormular = frmSetup
-            If mFormular.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If frmSetup.ShowDialog = Windows.Forms.DialogResult.OK Then
                 My.Settings.NeuStart = False
             Else
                 Meldung = My.Resources.frmHintergrund_EinstAbbruchText
@@ -128,9 +126,8 @@ Public Class frmHintergrund
 
         Else
             'Sprach-Icon anpassen 
-            mFormular = frmÜbersicht
-            mFormular.MdiParent = Me
-            mFormular.Show()
+            frmÜbersicht.MdiParent = Me
+            frmÜbersicht.Show()
             tsmDe.Image = My.Resources.de_1
             tsmnuDe.CheckState = CheckState.Checked
         End If
@@ -142,9 +139,8 @@ Public Class frmHintergrund
         My.Settings.NeuStart = False  'Vorbereitung für Neues Setup beim Programmstart
         My.Settings.Save()
 
-        mFormular = frmÜbersicht
-        mFormular.MdiParent = Me
-        mFormular.Show()
+        frmÜbersicht.MdiParent = Me
+        frmÜbersicht.Show()
 
         geLaden = True
 
@@ -301,7 +297,6 @@ Public Class frmHintergrund
 
     Private Sub tsmnuDrucken_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmnuDrucken.Click, mnuDrucken.Click
 
-        Dim g As Graphics = Me.CreateGraphics()
         Dim mDrucker As String
 
         ' The printer from the settings takes precedence; without one, StandardDrucker is used.
@@ -319,7 +314,6 @@ Public Class frmHintergrund
         AddHandler pd.PrintPage, AddressOf ÜbersichtDrucken
         pd.PrinterSettings.Copies = 1
         pd.Print()
-        g.Dispose()
 
     End Sub
 
@@ -774,9 +768,9 @@ Public Class frmHintergrund
             returnWert = AnFrage("(v)", True)
             DatenGelesen = False
             If returnWert <> "" Then
-                Using st As New IO.StreamWriter(IO.Path.Combine(DesktopPath, Convert.ToString("SpeicherInhalt.ue")))
+                Using st As New IO.StreamWriter(IO.Path.Combine(DesktopPath, "SpeicherInhalt.ue"))
                     st.Write(returnWert)
-                    MessageBox.Show("Datei " & IO.Path.Combine(DesktopPath, Convert.ToString("SpeicherInhalt.ue")).ToString & " geschrieben.")
+                    MessageBox.Show("Datei " & IO.Path.Combine(DesktopPath, "SpeicherInhalt.ue") & " geschrieben.")
                 End Using
             End If
 
@@ -784,9 +778,9 @@ Public Class frmHintergrund
 
             ' On an exception, whatever was received so far is written together with the error
             ' message.
-            Using st As New IO.StreamWriter(IO.Path.Combine(DesktopPath, Convert.ToString("SpeicherInhalt.ue")))
+            Using st As New IO.StreamWriter(IO.Path.Combine(DesktopPath, "SpeicherInhalt.ue"))
                 st.Write(returnWert & vbCrLf & vbCrLf & ex.Message)
-                MessageBox.Show("Datei " & IO.Path.Combine(DesktopPath, Convert.ToString("SpeicherInhalt.ue")).ToString & " mit Fehlerprotokoll geschrieben.")
+                MessageBox.Show("Datei " & IO.Path.Combine(DesktopPath, "SpeicherInhalt.ue") & " mit Fehlerprotokoll geschrieben.")
             End Using
 
         End Try

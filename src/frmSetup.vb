@@ -56,7 +56,7 @@ Public Class frmSetup
             Try
                 With SerialPort1
                     .PortName = ComPort
-                    .ReadTimeout = Integer.Parse(500)
+                    .ReadTimeout = 500
                     .Open()
                 End With
             Catch ex As Exception

@@ -5,7 +5,7 @@ Partial Class MyApplication
 
     e.ExitApplication = False ' Programm läuft weiter (Vorsicht! Endlosschleifen möglich!)
 
-    Dim stack As String = e.Exception.StackTrace.ToString
+    Dim stack As String = e.Exception.StackTrace
 
     Dim arr As String()
     arr = stack.Split(vbCr)
@@ -22,7 +22,7 @@ Partial Class MyApplication
     ' Math.Max keeps the whole line when it lacks "TP62"; Remove(-1) would throw.
     Dim fundindex As String = zeile.Remove(0, Math.Max(zeile.IndexOf("TP62"), 0))
     ' Cuts after the first ")"; with none, Remove(0) leaves the cause empty.
-    fehlerMeldung = e.Exception.Message.ToString & ControlChars.CrLf & "Ursache: " & fundindex.Remove(fundindex.IndexOf(")") + 1)
+    fehlerMeldung = e.Exception.Message & ControlChars.CrLf & "Ursache: " & fundindex.Remove(fundindex.IndexOf(")") + 1)
 
     ' Logged before the timestamp is prepended.
     logData("Fehler: " & Globale.fehlerMeldung.Replace(vbCrLf, " - "))
