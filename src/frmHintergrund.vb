@@ -24,11 +24,11 @@ Public Class frmHintergrund
     ''' <summary>
     ''' Rows drawn on the current page; 0 between pages.
     ''' </summary>
-    Dim j As Integer
+    Dim zeilenAufSeite As Integer
     ''' <summary>
     ''' Index of the row the next page starts with; 0 when no print job is running.
     ''' </summary>
-    Dim k As Integer = 0
+    Dim startZeile As Integer = 0
     Dim mFont As New Font("Arial", 12)
 
 #End Region
@@ -382,7 +382,7 @@ Public Class frmHintergrund
 
         Dim mText As String
         Dim x1, y1 As Integer
-        Dim z1 As Integer = 10
+        Dim zeilenHöhe As Integer = 10
 
         Globale.globKulturelles()
 
@@ -402,19 +402,20 @@ Public Class frmHintergrund
         mStringFormat.Alignment = StringAlignment.Center
         g.DrawString(mText, mFont, mPinsel, 100, 15, mStringFormat)
 
-        Dim mDruckSeite As Short
+        Dim mDruckZeile As Short
 
-        ' Each PrintPage call resumes at row k and prints rows k to ZeilenZahl-2, which is
-        ' ZeilenZahl-1 rows numbered from 1. Every index in that range needs txtDatum, txtZeit,
-        ' txtName, txtT1 to txtT6 (and txtHygMarke when shown) in frmÜbersicht.pnlGesamt, or
-        ' Controls(...) returns Nothing and .Text throws. If k is past the end, the loop does not
-        ' run and HasMorePages keeps its default False.
-        For mDruckSeite = k To ZeilenZahl - 2
-            j += 1
+        ' Each PrintPage call resumes at row startZeile and prints rows startZeile to
+        ' ZeilenZahl-2, which is ZeilenZahl-1 rows numbered from 1. Every index in that range
+        ' needs txtDatum, txtZeit, txtName, txtT1 to txtT6 (and txtHygMarke when shown) in
+        ' frmÜbersicht.pnlGesamt, or Controls(...) returns Nothing and .Text throws. If
+        ' startZeile is past the end, the loop does not run and HasMorePages keeps its default
+        ' False.
+        For mDruckZeile = startZeile To ZeilenZahl - 2
+            zeilenAufSeite += 1
 
-            ' j counts the loop passes since the last page break, so the column header is drawn
-            ' only on the first pass of each page.
-            If j = 1 Then
+            ' zeilenAufSeite counts the loop passes since the last page break, so the column
+            ' header is drawn only on the first pass of each page.
+            If zeilenAufSeite = 1 Then
 
                 e.Graphics.PageUnit = GraphicsUnit.Millimeter
                 mFont = New Font("Arial", 11, FontStyle.Bold)
@@ -447,90 +448,91 @@ Public Class frmHintergrund
                 If My.Settings.AnzHygMarke Then g.DrawString(mText, mFont, mPinsel, x1 + 152, y1 + 3, mStringFormat)
 
                 g.DrawLine(mStift, x1, y1, 180, y1)  'Obere waagerechte Linie
-                g.DrawLine(mStift, x1, y1 + z1, 180, y1 + z1)  'Untere waagerechte Linie
-                g.DrawLine(mStift, x1, y1, x1, y1 + z1)     'linke Senkrechte "#"
-                g.DrawLine(mStift, x1 + 10, y1, x1 + 10, y1 + z1)  'rechte Senkrechte "#"
-                g.DrawLine(mStift, x1 + 35, y1, x1 + 35, y1 + z1)  'rechte Senkrechte "Datum"
-                g.DrawLine(mStift, x1 + 50, y1, x1 + 50, y1 + z1)  'rechte Senkrechte "Zeit"
-                g.DrawLine(mStift, x1 + 70, y1, x1 + 70, y1 + z1)  'rechte Senkrechte "Name"
-                g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 82, x1 + 85), y1, IIf(My.Settings.AnzHygMarke, x1 + 82, x1 + 85), y1 + z1)  'rechte Senkrechte "T1"
-                g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 94, x1 + 100), y1, IIf(My.Settings.AnzHygMarke, x1 + 94, x1 + 100), y1 + z1)  'rechte Senkrechte "T2"
-                g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 106, x1 + 115), y1, IIf(My.Settings.AnzHygMarke, x1 + 106, x1 + 115), y1 + z1)  'rechte Senkrechte "T3"
-                g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 118, x1 + 130), y1, IIf(My.Settings.AnzHygMarke, x1 + 118, x1 + 130), y1 + z1)  'rechte Senkrechte "T4"
-                g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 130, x1 + 145), y1, IIf(My.Settings.AnzHygMarke, x1 + 130, x1 + 145), y1 + z1)  'rechte Senkrechte "T5"
-                g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 142, x1 + 160), y1, IIf(My.Settings.AnzHygMarke, x1 + 142, x1 + 160), y1 + z1)  'rechte Senkrechte "T6-
-                If My.Settings.AnzHygMarke Then g.DrawLine(mStift, x1 + 160, y1, x1 + 160, y1 + z1)  ''äußerste rechte Senkrechte "HygMarke"
+                g.DrawLine(mStift, x1, y1 + zeilenHöhe, 180, y1 + zeilenHöhe)  'Untere waagerechte Linie
+                g.DrawLine(mStift, x1, y1, x1, y1 + zeilenHöhe)     'linke Senkrechte "#"
+                g.DrawLine(mStift, x1 + 10, y1, x1 + 10, y1 + zeilenHöhe)  'rechte Senkrechte "#"
+                g.DrawLine(mStift, x1 + 35, y1, x1 + 35, y1 + zeilenHöhe)  'rechte Senkrechte "Datum"
+                g.DrawLine(mStift, x1 + 50, y1, x1 + 50, y1 + zeilenHöhe)  'rechte Senkrechte "Zeit"
+                g.DrawLine(mStift, x1 + 70, y1, x1 + 70, y1 + zeilenHöhe)  'rechte Senkrechte "Name"
+                g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 82, x1 + 85), y1, IIf(My.Settings.AnzHygMarke, x1 + 82, x1 + 85), y1 + zeilenHöhe)  'rechte Senkrechte "T1"
+                g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 94, x1 + 100), y1, IIf(My.Settings.AnzHygMarke, x1 + 94, x1 + 100), y1 + zeilenHöhe)  'rechte Senkrechte "T2"
+                g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 106, x1 + 115), y1, IIf(My.Settings.AnzHygMarke, x1 + 106, x1 + 115), y1 + zeilenHöhe)  'rechte Senkrechte "T3"
+                g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 118, x1 + 130), y1, IIf(My.Settings.AnzHygMarke, x1 + 118, x1 + 130), y1 + zeilenHöhe)  'rechte Senkrechte "T4"
+                g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 130, x1 + 145), y1, IIf(My.Settings.AnzHygMarke, x1 + 130, x1 + 145), y1 + zeilenHöhe)  'rechte Senkrechte "T5"
+                g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 142, x1 + 160), y1, IIf(My.Settings.AnzHygMarke, x1 + 142, x1 + 160), y1 + zeilenHöhe)  'rechte Senkrechte "T6-
+                If My.Settings.AnzHygMarke Then g.DrawLine(mStift, x1 + 160, y1, x1 + 160, y1 + zeilenHöhe)  ''äußerste rechte Senkrechte "HygMarke"
 
             End If
 
             mFont = New Font("Arial", 10, FontStyle.Regular)
 
-            y1 = y1 + z1
+            y1 = y1 + zeilenHöhe
 
             ''Alle weiteren Zeilen , also alle Daten 
             Dim pnlGesamt As Panel
 
-            z1 = 10
+            zeilenHöhe = 10
             pnlGesamt = frmÜbersicht.pnlGesamt
 
             mStringFormat.Alignment = StringAlignment.Center
 
-            mText = (mDruckSeite + 1)
+            mText = (mDruckZeile + 1)
             g.DrawString(mText, mFont, mPinsel, x1 + 5, y1 + 3, mStringFormat)
-            mText = pnlGesamt.Controls("txtDatum" & CStr(mDruckSeite)).Text
+            mText = pnlGesamt.Controls("txtDatum" & CStr(mDruckZeile)).Text
             g.DrawString(mText, mFont, mPinsel, x1 + 22, y1 + 3, mStringFormat)
-            mText = pnlGesamt.Controls("txtZeit" & CStr(mDruckSeite)).Text
+            mText = pnlGesamt.Controls("txtZeit" & CStr(mDruckZeile)).Text
             g.DrawString(mText, mFont, mPinsel, x1 + 43, y1 + 3, mStringFormat)
-            mText = pnlGesamt.Controls("txtName" & CStr(mDruckSeite)).Text
+            mText = pnlGesamt.Controls("txtName" & CStr(mDruckZeile)).Text
             g.DrawString(mText, mFont, mPinsel, x1 + 60, y1 + 3, mStringFormat)
-            mText = pnlGesamt.Controls("txtT1" & CStr(mDruckSeite)).Text
+            mText = pnlGesamt.Controls("txtT1" & CStr(mDruckZeile)).Text
             g.DrawString(mText, mFont, mPinsel, IIf(My.Settings.AnzHygMarke, x1 + 76, x1 + 77.5), y1 + 3, mStringFormat)
-            mText = pnlGesamt.Controls("txtT2" & CStr(mDruckSeite)).Text
+            mText = pnlGesamt.Controls("txtT2" & CStr(mDruckZeile)).Text
             g.DrawString(mText, mFont, mPinsel, IIf(My.Settings.AnzHygMarke, x1 + 88, x1 + 92.5), y1 + 3, mStringFormat)
-            mText = pnlGesamt.Controls("txtT3" & CStr(mDruckSeite)).Text
+            mText = pnlGesamt.Controls("txtT3" & CStr(mDruckZeile)).Text
             g.DrawString(mText, mFont, mPinsel, IIf(My.Settings.AnzHygMarke, x1 + 100, x1 + 107.5), y1 + 3, mStringFormat)
-            mText = pnlGesamt.Controls("txtT4" & CStr(mDruckSeite)).Text
+            mText = pnlGesamt.Controls("txtT4" & CStr(mDruckZeile)).Text
             g.DrawString(mText, mFont, mPinsel, IIf(My.Settings.AnzHygMarke, x1 + 112, x1 + 122.5), y1 + 3, mStringFormat)
-            mText = pnlGesamt.Controls("txtT5" & CStr(mDruckSeite)).Text
+            mText = pnlGesamt.Controls("txtT5" & CStr(mDruckZeile)).Text
             g.DrawString(mText, mFont, mPinsel, IIf(My.Settings.AnzHygMarke, x1 + 124, x1 + 137.5), y1 + 3, mStringFormat)
-            mText = pnlGesamt.Controls("txtT6" & CStr(mDruckSeite)).Text
+            mText = pnlGesamt.Controls("txtT6" & CStr(mDruckZeile)).Text
             g.DrawString(mText, mFont, mPinsel, IIf(My.Settings.AnzHygMarke, x1 + 136, x1 + 152.5), y1 + 3, mStringFormat)
             ' When the hygiene mark is off, mText still holds the T6 text here but is not drawn.
-            If My.Settings.AnzHygMarke Then mText = pnlGesamt.Controls("txtHygMarke" & CStr(mDruckSeite)).Text  'Hygiene Marke
+            If My.Settings.AnzHygMarke Then mText = pnlGesamt.Controls("txtHygMarke" & CStr(mDruckZeile)).Text  'Hygiene Marke
             If My.Settings.AnzHygMarke Then g.DrawString(mText, mFont, mPinsel, x1 + 151, y1 + 3, mStringFormat)
 
             g.DrawLine(mStift, x1, y1, 180, y1)  'Obere waagerechte Linie
-            g.DrawLine(mStift, x1, y1 + z1, 180, y1 + z1)  'Untere waagerechte Linie
-            g.DrawLine(mStift, x1, y1, x1, y1 + z1)     'linke Senkrechte "#"
-            g.DrawLine(mStift, x1 + 10, y1, x1 + 10, y1 + z1)  'rechte Senkrechte "#"
-            g.DrawLine(mStift, x1 + 35, y1, x1 + 35, y1 + z1)  'rechte Senkrechte "Datum"
-            g.DrawLine(mStift, x1 + 50, y1, x1 + 50, y1 + z1)  'rechte Senkrechte "Zeit"
-            g.DrawLine(mStift, x1 + 70, y1, x1 + 70, y1 + z1)  'rechte Senkrechte "Name"
-            g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 82, x1 + 85), y1, IIf(My.Settings.AnzHygMarke, x1 + 82, x1 + 85), y1 + z1)  'rechte Senkrechte "T1"
-            g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 94, x1 + 100), y1, IIf(My.Settings.AnzHygMarke, x1 + 94, x1 + 100), y1 + z1)  'rechte Senkrechte "T2"
-            g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 106, x1 + 115), y1, IIf(My.Settings.AnzHygMarke, x1 + 106, x1 + 115), y1 + z1)  'rechte Senkrechte "T3"
-            g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 118, x1 + 130), y1, IIf(My.Settings.AnzHygMarke, x1 + 118, x1 + 130), y1 + z1)  'rechte Senkrechte "T4"
-            g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 130, x1 + 145), y1, IIf(My.Settings.AnzHygMarke, x1 + 130, x1 + 145), y1 + z1)  'rechte Senkrechte "T5"
-            g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 142, x1 + 160), y1, IIf(My.Settings.AnzHygMarke, x1 + 142, x1 + 160), y1 + z1)  'rechte Senkrechte "T6-
-            If My.Settings.AnzHygMarke Then g.DrawLine(mStift, x1 + 160, y1, x1 + 160, y1 + z1)  ''äußerste rechte Senkrechte "HygMarke"
+            g.DrawLine(mStift, x1, y1 + zeilenHöhe, 180, y1 + zeilenHöhe)  'Untere waagerechte Linie
+            g.DrawLine(mStift, x1, y1, x1, y1 + zeilenHöhe)     'linke Senkrechte "#"
+            g.DrawLine(mStift, x1 + 10, y1, x1 + 10, y1 + zeilenHöhe)  'rechte Senkrechte "#"
+            g.DrawLine(mStift, x1 + 35, y1, x1 + 35, y1 + zeilenHöhe)  'rechte Senkrechte "Datum"
+            g.DrawLine(mStift, x1 + 50, y1, x1 + 50, y1 + zeilenHöhe)  'rechte Senkrechte "Zeit"
+            g.DrawLine(mStift, x1 + 70, y1, x1 + 70, y1 + zeilenHöhe)  'rechte Senkrechte "Name"
+            g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 82, x1 + 85), y1, IIf(My.Settings.AnzHygMarke, x1 + 82, x1 + 85), y1 + zeilenHöhe)  'rechte Senkrechte "T1"
+            g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 94, x1 + 100), y1, IIf(My.Settings.AnzHygMarke, x1 + 94, x1 + 100), y1 + zeilenHöhe)  'rechte Senkrechte "T2"
+            g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 106, x1 + 115), y1, IIf(My.Settings.AnzHygMarke, x1 + 106, x1 + 115), y1 + zeilenHöhe)  'rechte Senkrechte "T3"
+            g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 118, x1 + 130), y1, IIf(My.Settings.AnzHygMarke, x1 + 118, x1 + 130), y1 + zeilenHöhe)  'rechte Senkrechte "T4"
+            g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 130, x1 + 145), y1, IIf(My.Settings.AnzHygMarke, x1 + 130, x1 + 145), y1 + zeilenHöhe)  'rechte Senkrechte "T5"
+            g.DrawLine(mStift, IIf(My.Settings.AnzHygMarke, x1 + 142, x1 + 160), y1, IIf(My.Settings.AnzHygMarke, x1 + 142, x1 + 160), y1 + zeilenHöhe)  'rechte Senkrechte "T6-
+            If My.Settings.AnzHygMarke Then g.DrawLine(mStift, x1 + 160, y1, x1 + 160, y1 + zeilenHöhe)  ''äußerste rechte Senkrechte "HygMarke"
 
             ' Rows start at y 35 and step 10 mm, so the row drawn at y 255 is the first to reach
             ' the limit. Each page holds the header plus 23 rows, and the footer sits at y 265.
             ' The last row ends the job even when it fills the page.
-            If y1 >= 250 And mDruckSeite < ZeilenZahl - 2 Then
+            If y1 >= 250 And mDruckZeile < ZeilenZahl - 2 Then
                 '2.Seite der Ausdrucks vorbereiten
-                j = 0
+                zeilenAufSeite = 0
                 y1 = 25
-                ' k and j are form fields because PrintPage is raised once per page, so the
-                ' position must survive between calls. Both go back to 0 after the last row so the
-                ' next job starts from the top. The next page starts after the row just drawn.
-                k = mDruckSeite + 1
+                ' startZeile and zeilenAufSeite are form fields because PrintPage is raised once per
+                ' page, so the position must survive between calls. Both go back to 0 after the
+                ' last row so the next job starts from the top. The next page starts after the row
+                ' just drawn.
+                startZeile = mDruckZeile + 1
                 e.HasMorePages = True
                 Exit For
             Else
-                If mDruckSeite = ZeilenZahl - 2 Then
-                    j = 0
-                    k = 0
+                If mDruckZeile = ZeilenZahl - 2 Then
+                    zeilenAufSeite = 0
+                    startZeile = 0
                     e.HasMorePages = False
                     Exit For
                 End If
@@ -667,14 +669,14 @@ Public Class frmHintergrund
             sprachNeuStart = True
             Dim progTP62 As New Process
 
-            Dim AktPfad As String
+            Dim AktDateiName As String
             ' File name part of the program path only, for example TP62.exe.
-            AktPfad = Application.ExecutablePath.Substring(Application.ExecutablePath.LastIndexOf("\") + 1)
+            AktDateiName = Application.ExecutablePath.Substring(Application.ExecutablePath.LastIndexOf("\") + 1)
 
             progTP62.StartInfo.FileName = Path.Combine(Application.StartupPath, "UE_Start.exe")
             ' Arguments are the full program path, its file name and the language code, separated
             ' by spaces.
-            progTP62.StartInfo.Arguments = Application.ExecutablePath & " " & AktPfad & " " & idiom
+            progTP62.StartInfo.Arguments = Application.ExecutablePath & " " & AktDateiName & " " & idiom
             Try
                 progTP62.Start()
 
