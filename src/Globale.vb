@@ -92,12 +92,12 @@ Module Globale
                 Exit Sub
             End If
 
-            Dim wahl() As String
+            Dim zeilen() As String
             ' The reply is split on CR, and the last piece is never shown as a row. Every loop
             ' below stops at ZeilenZahl - 2, so ZeilenZahl is always one more than the number of
             ' data rows.
-            wahl = DatenString.Split(vbCr)
-            ZeilenZahl = wahl.Length
+            zeilen = DatenString.Split(vbCr)
+            ZeilenZahl = zeilen.Length
 
 
             ' 34 px per row matches the row spacing in TabellenZeile. For example, 10 data rows
@@ -119,30 +119,30 @@ Module Globale
                 Try
                     ' Character 0 of each line is skipped; the date is at positions 1 to 10 and
                     ' the time at 12 to 16. Text that CDate rejects is kept as it stands.
-                    Messdatum(n) = CDate(wahl(n).Substring(1, 10))
+                    Messdatum(n) = CDate(zeilen(n).Substring(1, 10))
                 Catch ex As Exception
-                    Messdatum(n) = wahl(n).Substring(1, 10)
+                    Messdatum(n) = zeilen(n).Substring(1, 10)
                 End Try
 
                 Try
-                    Messzeit(n) = CDate(wahl(n).Substring(12, 5))
+                    Messzeit(n) = CDate(zeilen(n).Substring(12, 5))
                 Catch ex As Exception
-                    Messzeit(n) = wahl(n).Substring(12, 5)
+                    Messzeit(n) = zeilen(n).Substring(12, 5)
                 End Try
 
                 ' Tab fields 1 to 6 carry T1 to T6, and field 7 carries the device's own hygiene
                 ' mark.
-                T1(n) = CDec(Split(wahl(n), vbTab, , vbBinaryCompare)(1).Replace(".", ","))
-                T2(n) = CDec(Split(wahl(n), vbTab, , vbBinaryCompare)(2).Replace(".", ","))
-                T3(n) = CDec(Split(wahl(n), vbTab, , vbBinaryCompare)(3).Replace(".", ","))
-                T4(n) = CDec(Split(wahl(n), vbTab, , vbBinaryCompare)(4).Replace(".", ","))
-                T5(n) = CDec(Split(wahl(n), vbTab, , vbBinaryCompare)(5).Replace(".", ","))
-                T6(n) = CDec(Split(wahl(n), vbTab, , vbBinaryCompare)(6).Replace(".", ","))
+                T1(n) = CDec(Split(zeilen(n), vbTab, , vbBinaryCompare)(1).Replace(".", ","))
+                T2(n) = CDec(Split(zeilen(n), vbTab, , vbBinaryCompare)(2).Replace(".", ","))
+                T3(n) = CDec(Split(zeilen(n), vbTab, , vbBinaryCompare)(3).Replace(".", ","))
+                T4(n) = CDec(Split(zeilen(n), vbTab, , vbBinaryCompare)(4).Replace(".", ","))
+                T5(n) = CDec(Split(zeilen(n), vbTab, , vbBinaryCompare)(5).Replace(".", ","))
+                T6(n) = CDec(Split(zeilen(n), vbTab, , vbBinaryCompare)(6).Replace(".", ","))
                 If My.Settings.TP62_S = False Then
                     ' The device's mark is taken only for a threshold of 55; any other threshold
                     ' recomputes it from T1 to T6.
                     If My.Settings.HygTemperatur = 55 Then
-                        HygMarke(n) = CInt((Split(wahl(n), vbTab, , vbBinaryCompare)(7)))
+                        HygMarke(n) = CInt((Split(zeilen(n), vbTab, , vbBinaryCompare)(7)))
                     Else
                         globHygieneBerechnung(n)
 
@@ -150,7 +150,7 @@ Module Globale
                 End If
 
                 ' The name is the last four characters of the line.
-                EName(n) = wahl(n).Substring(wahl(n).Count - 4)
+                EName(n) = zeilen(n).Substring(zeilen(n).Count - 4)
             Next
 
             ' Restores the culture of the chosen language, in which the table is shown and saved.
@@ -297,10 +297,10 @@ Module Globale
         For x = 0 To DatenZeile.GetUpperBound(0) - 1
             If Not IsNothing(DatenZeile(x + 1)) Then
 
-                Dim dmyMesszeit As String = DatenZeile(x + 1).Split(vbTab)(1)
+                Dim messZeitText As String = DatenZeile(x + 1).Split(vbTab)(1)
                 Dim messZeitWert As DateTime
                 Try
-                    messZeitWert = CDate(Left(dmyMesszeit, 8))
+                    messZeitWert = CDate(Left(messZeitText, 8))
                 Catch ex As Exception
 
                 End Try
@@ -309,10 +309,10 @@ Module Globale
                 ' Times saved with a "p.m." or "a.m." suffix at position 9 are turned into 24-hour
                 ' values. "p.m." adds 12 hours except at 12. "a.m." at 12 adds 12 hours, so 12:xx
                 ' becomes 00:xx of the next day; only the time part is shown.
-                If dmyMesszeit.Count > 8 Then
-                    If dmyMesszeit.Substring(9) = "p.m." And Not Hour(messZeitWert) = 12 Then messZeitWert = messZeitWert.AddHours(12)
+                If messZeitText.Count > 8 Then
+                    If messZeitText.Substring(9) = "p.m." And Not Hour(messZeitWert) = 12 Then messZeitWert = messZeitWert.AddHours(12)
 
-                    If dmyMesszeit.Substring(9) = "a.m." And Hour(messZeitWert) = 12 Then messZeitWert = messZeitWert.AddHours(12)
+                    If messZeitText.Substring(9) = "a.m." And Hour(messZeitWert) = 12 Then messZeitWert = messZeitWert.AddHours(12)
                 End If
 
 
@@ -372,16 +372,16 @@ Module Globale
             If dResult = DialogResult.Yes Then globDatenLesen()
         End If
 
-        Dim floc As Boolean
+        Dim geantwortet As Boolean
         ' "(i)" checks whether the device answers; the deletion is confirmed to the user only if
         ' it did.
-        If AnFrage("(i)", False) <> "" Then floc = True
+        If AnFrage("(i)", False) <> "" Then geantwortet = True
 
         ' Keeps AnFrage from showing its no-reply message while "(n)" is sent.
         LöscheDaten = True
         AnFrage("(n)", False)
 
-        If floc Then MessageBox.Show(My.Resources.globDatenLöschen_LöschBestText, My.Resources.globDatenLöschen_LöschBestCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        If geantwortet Then MessageBox.Show(My.Resources.globDatenLöschen_LöschBestText, My.Resources.globDatenLöschen_LöschBestCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         LöscheDaten = False
     End Sub
@@ -745,7 +745,7 @@ Module Globale
             Return antwort
         End With
     End Function
-    Public Sub globUhrStellen(ByVal einzalAufruf As Boolean)
+    Public Sub globUhrStellen(ByVal einzelAufruf As Boolean)
         'Uhrzeit Stellen
         frmÜbersicht.lblBitteWarten.Visible = True
         Application.DoEvents()
@@ -788,7 +788,7 @@ Module Globale
                             VerbindungsProbleme = True
                             Exit Sub
                         End If
-                        If einzalAufruf Then MessageBox.Show("Clock updated sucessfully.", "Clock-update")
+                        If einzelAufruf Then MessageBox.Show("Clock updated sucessfully.", "Clock-update")
                         VerbindungsProbleme = False
                     Catch ex As Exception
                         If VerbindungsProbleme = False Then
