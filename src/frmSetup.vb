@@ -143,12 +143,12 @@ Public Class frmSetup
         picPortOK.Visible = False
         geändert = True
         If chkAutoInterface.Checked = True Then
-            Dim index As DialogResult
-            index = MessageBox.Show(My.Resources.frmSetup_AutoInterfaceFrage1 & vbCrLf & vbCrLf & _
+            Dim ergebnis As DialogResult
+            ergebnis = MessageBox.Show(My.Resources.frmSetup_AutoInterfaceFrage1 & vbCrLf & vbCrLf & _
                                     My.Resources.frmSetup_AutoInterfaceFrage2, _
                                     "Auto-Setup", _
                                     MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-            If index = DialogResult.No Then
+            If ergebnis = DialogResult.No Then
                 ' With geLaden False, the re-entered handler only re-enables the combo box and
                 ' returns, so no second prompt appears.
                 geLaden = False

@@ -10,7 +10,7 @@ Public Class frmSprachWahl
     ''' <summary>
     ''' Runs for the unchecked button as well, so idiom holds whichever button fired last.
     ''' </summary>
-    Private Sub rdbDE_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdb_de.CheckedChanged, rdb_en.CheckedChanged, rdb_fr.CheckedChanged, rdb_es.CheckedChanged, rdb_it.CheckedChanged
+    Private Sub rdbSprache_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdb_de.CheckedChanged, rdb_en.CheckedChanged, rdb_fr.CheckedChanged, rdb_es.CheckedChanged, rdb_it.CheckedChanged
         ' Takes the text after the underscore, so every flag must keep the name form "rdb_xx"; the
         ' suffix becomes the culture name.
         idiom = Split(sender.name, "_")(1)

@@ -55,30 +55,30 @@ Public Class frmÜbersicht
     ''' </summary>
     Private Sub frmÜbersicht_Paint(sender As Object, e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         If Not geladen Then Exit Sub
-        Dim beraBack As New Pen(Color.Gainsboro, 1)
+        Dim linienStift As New Pen(Color.Gainsboro, 1)
         Dim count% = 5
 
         Do While count < (Me.Width)
-            e.Graphics.DrawLine(beraBack, count, -10, count, Me.Height + 20) ' draw a vertical line
+            e.Graphics.DrawLine(linienStift, count, -10, count, Me.Height + 20) ' draw a vertical line
             count = count + 5
         Loop
 
-        Dim FontDRK As Font = CustomFont.GetInstance(36, FontStyle.Regular)
-        Dim myDrkFormat As New StringFormat
-        myDrkFormat.Alignment = StringAlignment.Far
+        Dim schrift As Font = CustomFont.GetInstance(36, FontStyle.Regular)
+        Dim ausrichtung As New StringFormat
+        ausrichtung.Alignment = StringAlignment.Far
 
-        Dim PrgName As String = "Musterfirma Messsysteme AG"
+        Dim FirmenName As String = "Musterfirma Messsysteme AG"
 
         ' After RotateTransform(-90) a point (x, y) lands on screen at (y, -x), so the text runs
         ' bottom to top at x = 20, ending 10 px above lblTP's top because of Far alignment. For
         ' example, lblTP.Top = 50 ends it at y = 40.
         e.Graphics.RotateTransform(-90)
 
-        e.Graphics.DrawString(PrgName, FontDRK, Brushes.Snow, ((lblTP.Top - 10) * -1), 20, myDrkFormat)
+        e.Graphics.DrawString(FirmenName, schrift, Brushes.Snow, ((lblTP.Top - 10) * -1), 20, ausrichtung)
         e.Graphics.ResetTransform()
-        beraBack.Dispose()
-        FontDRK.Dispose()
-        myDrkFormat.Dispose()
+        linienStift.Dispose()
+        schrift.Dispose()
+        ausrichtung.Dispose()
 
 
     End Sub

@@ -20,9 +20,9 @@ Partial Class MyApplication
     Next
 
     ' Math.Max keeps the whole line when it lacks "TP62"; Remove(-1) would throw.
-    Dim fundindex As String = zeile.Remove(0, Math.Max(zeile.IndexOf("TP62"), 0))
+    Dim ursache As String = zeile.Remove(0, Math.Max(zeile.IndexOf("TP62"), 0))
     ' Cuts after the first ")"; with none, Remove(0) leaves the cause empty.
-    fehlerMeldung = e.Exception.Message & ControlChars.CrLf & "Ursache: " & fundindex.Remove(fundindex.IndexOf(")") + 1)
+    fehlerMeldung = e.Exception.Message & ControlChars.CrLf & "Ursache: " & ursache.Remove(ursache.IndexOf(")") + 1)
 
     ' Logged before the timestamp is prepended.
     logData("Fehler: " & Globale.fehlerMeldung.Replace(vbCrLf, " - "))
